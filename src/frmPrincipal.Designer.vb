@@ -1,0 +1,57 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tmrIdiomas As System.Windows.Forms.Timer
+    Friend WithEvents panel_salones As Panel
+    Friend WithEvents panelVentasActivas As PanelTactil2017.PanelTactil
+    Friend WithEvents bt_salir_salones As Button
+    Friend WithEvents lb_nombresalon As Label
+    Public WithEvents grid_Detalles As DataGridView
+    Friend WithEvents btnVerTodo As Button
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Button1 As Button
+    Friend WithEvents btnConfiguracion As Button
+    Friend WithEvents btnVerServidos As Button
+    Friend WithEvents btnVerNoServidos As Button
+    Friend WithEvents lblNumPedido As Label
+    Friend WithEvents PanelGrid As Panel
+    Friend WithEvents lblSegActualizacion As Label
+    Friend WithEvents tmrActualizar As Windows.Forms.Timer
+    Friend WithEvents lblHora As Label
+    Friend WithEvents tmrHora As Windows.Forms.Timer
+    Friend WithEvents PanelConfig As Panel
+    Friend WithEvents Label5 As Label
+    Friend WithEvents PanelTactilZonas As PanelTactil2017.PanelTactil
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents SelectorSeg As TrackBar
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents BtnOnOffPwd As btnOnOff
+    Friend WithEvents btnSalirConfig As Button
+    Friend WithEvents lblSegundos As Label
+    Friend WithEvents btnColor6 As Button
+    Friend WithEvents btnColor5 As Button
+    Friend WithEvents btnColor4 As Button
+    Friend WithEvents btnColor3 As Button
+    Friend WithEvents btnColor2 As Button
+    Friend WithEvents btnColor1 As Button
+    Friend WithEvents Label9 As Label
+    Friend WithEvents BtnOnOffTotal As btnOnOff
+    Friend WithEvents PictureBox6 As PictureBox
+    Friend WithEvents PictureBox5 As PictureBox
+    Friend WithEvents PictureBox3 As PictureBox
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents lblTotalServidos As Label
+    Friend WithEvents lblTotal As Label
+    Friend WithEvents PanelSinVentas As PanelTactil2017.PanelTactil
+    Friend WithEvents btnMostrarSinServir As Button
+    Friend WithEvents btnPedidosServidos As Button
+    Friend WithEvents btnUtilizarVisor As btnOnOff
+    Friend WithEvents Label7 As Label
+    Friend WithEvents PictureBox4 As PictureBox
+    Friend WithEvents nombre_item As DataGridViewTextBoxColumn
+End Class
