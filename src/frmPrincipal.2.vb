@@ -26,7 +26,7 @@ Partial Public Class frmPrincipal
 
         ' Gets only today's orders for the selected zone, oldest first. The date literal uses
         ' formato, so formato must match the date syntax the database expects.
-        SQL = "Select idventa,fechaVenta,horaVenta,idmesa,idcliente from Ventas " &
+        SQL = "Select idventa,fechaVenta,horaVenta,idmesa,idcliente,envio from Ventas " &
         "Where Servida = False and Preparado = False and idZona=" & ValorZona & " and fechaventa=" &
             Format(Date.Now, formato) & " order by horaVenta ASC"
         Dim reg As OleDbDataReader
@@ -36,8 +36,8 @@ Partial Public Class frmPrincipal
             If Not IsDBNull(reg("idVenta")) And Not IsDBNull(reg("horaVenta")) Then
                 Dim cant_fichaje As Integer
                 Dim cantidad_detalle As Integer
-                cant_fichaje = UnidadesFichaje(reg("idVenta"), reg("horaVenta"))
-                cantidad_detalle = unidadesDetalleFactura(reg("idventa"), reg("horaVenta"))
+                cant_fichaje = UnidadesFichaje(reg("idVenta"), reg("envio"))
+                cantidad_detalle = unidadesDetalleFactura(reg("idventa"), reg("envio"))
                 ' An order counts as pending while its detail units are more than its clocked
                 ' units. The served list below needs the two counts to be equal.
                 If cantidad_detalle > cant_fichaje Then 'Hay pedidos sin servir
@@ -77,14 +77,14 @@ Partial Public Class frmPrincipal
                     reg("horaVenta") & vbCrLf & Mesa & vbCrLf &
                         NumFact & vbCrLf & Cliente
 
-                    Dim objEnvio As New ids_EnvioFactura(reg("idventa"), reg("horaVenta"), Mesa, info)
+                    Dim objEnvio As New ids_EnvioFactura(reg("idventa"), reg("envio"), Mesa, info)
                     objPanel_Venta = CrearPanelPlantilla_Venta(objEnvio, Titulo, "",
                                                        ColorCabeceraVisor, ColorHoraVisor, colorFondo, ColorHora, info,
                                                        True, 10, FontStyle.Regular, False, False)
 
                     ' Each tile gets its own handler. The objPanel_Venta field ends up holding
                     ' only the last tile.
-                    AddHandler objPanel_Venta.ClickBoton, AddressOf PulsarOnPedido
+                    AddHandler objPanel_Venta.ClickBoton, AddressOf CD_btnEnvio_Click
 
                     listaPanels.Add(objPanel_Venta)
                     contador += 1
@@ -160,7 +160,7 @@ Partial Public Class frmPrincipal
         Dim listaPanels As New List(Of Object)
         Dim SQL As String
 
-        SQL = "Select idventa,fechaVenta,horaVenta,idmesa,idcliente from Ventas " &
+        SQL = "Select idventa,fechaVenta,horaVenta,idmesa,idcliente,envio from Ventas " &
        "Where Servida = TRUE and Preparado=False and idZona=" & ValorZona & " and fechaventa=" &
        Format(Date.Now, formato) & " order by horaVenta ASC"
 
@@ -172,8 +172,8 @@ Partial Public Class frmPrincipal
             If Not IsDBNull(reg("idVenta")) And Not IsDBNull(reg("horaVenta")) Then
                 Dim cant_fichaje As Integer
                 Dim cantidad_detalle As Integer
-                cant_fichaje = UnidadesFichaje(reg("idVenta"), reg("horaVenta"))
-                cantidad_detalle = unidadesDetalleFactura(reg("idventa"), reg("horaVenta"))
+                cant_fichaje = UnidadesFichaje(reg("idVenta"), reg("envio"))
+                cantidad_detalle = unidadesDetalleFactura(reg("idventa"), reg("envio"))
                 ' Needs the detail and clocked counts to be equal, and Servida is True in the
                 ' query.
                 If cantidad_detalle = cant_fichaje Then
@@ -197,13 +197,13 @@ Partial Public Class frmPrincipal
                     reg("horaVenta") & vbCrLf & Mesa & vbCrLf &
                         NumFact & vbCrLf & Cliente
 
-                    Dim objEnvio As New ids_EnvioFactura(reg("idventa"), reg("horaVenta"), Mesa, info)
+                    Dim objEnvio As New ids_EnvioFactura(reg("idventa"), reg("envio"), Mesa, info)
                     'Usamos el tipo ids_EnvioFactura por ser el más sencillo
                     objPanel_Venta_Servidos = CrearPanelPlantilla_Venta(objEnvio, Titulo, "",
                                                        ColorCabeceraVisor, ColorHoraVisor, colorFondo, ColorHora,
                                                        info, True, 10, FontStyle.Regular, False, False)
 
-                    AddHandler objPanel_Venta_Servidos.ClickBoton, AddressOf btnDetalles_Click
+                    AddHandler objPanel_Venta_Servidos.ClickBoton, AddressOf CD_btnDetallesDoble_Click
 
 
                     listaPanels.Add(objPanel_Venta_Servidos)
@@ -224,7 +224,7 @@ Partial Public Class frmPrincipal
         Dim reg As OleDbDataReader
         reg = conexionBD.ConsultaBD(SQL)
         If reg.Read Then
-            cantidad = IIf(IsDBNull(reg("CantidadServida")), 0, reg("Fichajes"))
+            cantidad = IIf(IsDBNull(reg("CantidadServida")), 0, reg("CantidadServida"))
         End If
         reg.Close()
         Return cantidad

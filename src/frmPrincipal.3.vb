@@ -151,12 +151,12 @@ Partial Public Class frmPrincipal
 
         If po.Valor Is Nothing Then Exit Sub
 
-        Dim oC As GestionVentas.clsVenta = DirectCast(po.Valor, GestionVentas.clsVenta)
+        Dim oC As ids_EnvioFactura = DirectCast(po.Valor, ids_EnvioFactura)
         Valor = oC.IdVenta
         lblNumPedido.Text = Traducir.traducir(6008) & Valor
         valorEnvio = oC.IdEnvio
-        lblNomMesa.Text = oC.nombremesa
-        lblMinutos.Text = oC.horaVenta
+        lblNomMesa.Text = oC.NomMesa
+        lblMinutos.Text = oC.Minutos
         lblSalon.Text = ObtenerSalonPedido(Valor)
 
 
@@ -236,7 +236,7 @@ Partial Public Class frmPrincipal
 
         If po.Valor Is Nothing Then Exit Sub
 
-        Dim oC As GestionVentas.clsVenta = DirectCast(po.Valor, GestionVentas.clsVenta)
+        Dim oC As ids_EnvioFactura = DirectCast(po.Valor, ids_EnvioFactura)
         Valor = oC.IdVenta
         lblNumPedido.Text = Traducir.traducir(6008) & Valor
         valorEnvio = oC.IdEnvio

@@ -305,8 +305,8 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub tmrHora_Tick(sender As Object, e As EventArgs) Handles tmrHora.Tick
-        ' The time is formatted with the current culture's default date and time pattern.
-        lblHora.Text = String.Format("{0}", Date.Now)
+        ' The time alone, as the label's design (00:00:00) has room for beside the countdown.
+        lblHora.Text = String.Format("{0:HH:mm:ss}", Date.Now)
     End Sub
 
     Private Sub btnConfiguracion_Click(sender As Object, e As EventArgs) Handles btnConfiguracion.Click
@@ -395,7 +395,7 @@ Partial Public Class frmPrincipal
 
         ' Settings are saved only through this button. Button3 hides the panel without writing
         ' anything. Zone and colour are kept in memory until this point.
-        sSQL = "Config_Visor='" & SEL_COLOR & "',"
+        sSQL = "Config_Visor='" & SEL_COLOR.ToArgb & "',"
         sSQL = sSQL & "Config_Zonas='" & ValorZona & "',"
         ' The seconds value is taken from the label, which only changes when the slider is
         ' scrolled.

@@ -8,6 +8,7 @@ Partial Public Class frmPrincipal
     Private colorear As ColorearNet
     Private TamañoOrigenAncho As Double
     Private TamañoOrigenAlto As Double
+    Private redimensionando As Boolean
     Private idioma As String
     Private multiIdioma As IdiomasNet
     Private colorLetraBotonCliente As System.Drawing.Color
@@ -212,6 +213,9 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub frmPrincipal_Resize(sender As Object, e As EventArgs)
+        ' Setting the size below raises Resize again: those nested events are left alone.
+        If redimensionando Then Return
+        redimensionando = True
         ' ResizeAlto holds the new width and ResizeAncho the new height; both are read before the
         ' form is set back to its stored size.
         Dim ResizeAlto As Double = Me.Width
@@ -224,6 +228,7 @@ Partial Public Class frmPrincipal
         Me.redimensionador.CambiarTamaño(Me, TamañoOrigenAncho, TamañoOrigenAlto, ResizeAlto, ResizeAncho)
         TamañoOrigenAncho = Me.Width
         TamañoOrigenAlto = Me.Height
+        redimensionando = False
     End Sub
 
     Private Sub lblTituloSeleccionProductos_Click(sender As Object, e As EventArgs)

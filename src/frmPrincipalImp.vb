@@ -220,7 +220,7 @@ Partial Public Class frmPrincipal
 
                         textoPdf = textoPdf & vbCrLf
 
-                        CreateTextoImprimir(textoPdf, Impresora, secCorteBarra, False, -1, Nothing, 0)
+                        cortarImpre(textoPdf, Impresora, secCorteBarra, False, -1, Nothing, 0)
 
                     End If
 
