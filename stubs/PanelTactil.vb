@@ -72,6 +72,12 @@ Namespace PanelTactil2017
             Dibujar()
         End Sub
 
+        ''' <summary>The tiles' text grows and shrinks with the panel's font.</summary>
+        Protected Overrides Sub OnFontChanged(e As EventArgs)
+            MyBase.OnFontChanged(e)
+            Dibujar()
+        End Sub
+
         Private Sub Dibujar()
             SuspendLayout()
             Do While Controls.Count > 0
@@ -106,7 +112,7 @@ Namespace PanelTactil2017
 
         Private Function Ficha(objeto As ObjetoPanel, limites As Rectangle) As Control
             Dim panel As New Panel With {.Bounds = limites, .BackColor = objeto.colorFondo, .BorderStyle = BorderStyle.FixedSingle}
-            Dim fuente As New Font(Font.FontFamily, objeto.tamaño, objeto.estilo)
+            Dim fuente As New Font(Font.FontFamily, objeto.tamaño * Font.Size / DefaultFont.Size, objeto.estilo)
             Dim texto As New Label With {.Text = objeto.texto, .ForeColor = objeto.colorTexto, .Font = fuente,
                                          .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter}
             Dim info As New Label With {.Text = objeto.info, .ForeColor = objeto.colorInfo, .BackColor = objeto.colorFondoInfo,

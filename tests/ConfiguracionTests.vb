@@ -26,6 +26,7 @@ Public Class ConfiguracionTests
         Elegir(form)
         form.btnSalirConfig.PerformClick()
         Assert.True(form.IsDisposed)
+        Assert.Null(frmInstance)
 
         form = Abrir(base)
         Assert.Equal(2L, form.ValorZona)

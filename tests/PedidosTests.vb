@@ -8,7 +8,10 @@ Public Class PedidosTests
         Assert.True(form.tmrActualizar.Enabled)
         Assert.True(form.lblNoTienePendientes.Visible)
         Assert.Empty(Fichas(form.panelVentasActivas))
-        form.Close()
+        Esperar(Function() form.lblHora.Text <> "00:00:00", 3)
+        Assert.Matches("^\d\d:\d\d:\d\d$", form.lblHora.Text)
+        form.bt_salir_salones.PerformClick()
+        Assert.True(form.IsDisposed)
     End Sub
 
     <Fact>
