@@ -71,7 +71,7 @@ Public Class PedidosTests
     End Sub
 
     <Fact>
-    Sub ElTiempoDeEsperaTineLaFicha()
+    Sub ElTiempoDeEsperaTiñeLaFicha()
         Dim form As frmPrincipal = Abrir(NuevaBase())
         Dim minutos As String = ""
         For Each caso In {New With {.hace = 9, .color = Color.Transparent}, New With {.hace = 10, .color = Color.FromArgb(253, 237, 236)},
