@@ -242,8 +242,8 @@ Partial Public Class frmPrincipal
         valorEnvio = oC.IdEnvio
 
 
-        btnVerTodo.BackColor = gestionColoresv.ObtenercolorFondoBoton
-        btnVerNoServidos.BackColor = gestionColoresv.ObtenerColor_Foco
+        btnVerTodo.BackColor = gestionColoresv.ObtenerColor_Foco
+        btnVerNoServidos.BackColor = gestionColoresv.ObtenercolorFondoBoton
         btnVerServidos.BackColor = gestionColoresv.ObtenercolorFondoBoton
         Me.PanelGrid.Visible = True
         While grid_Detalles.Rows.Count > 0

@@ -113,6 +113,8 @@ Partial Public Class frmPrincipal
 
                     grid_Detalles.ClearSelection()
 
+                    lblTotal.Text = ObtenerNumPendientes()
+
                 Else
 
                     Dim cadenaInsert As String = ""
@@ -457,7 +459,7 @@ Partial Public Class frmPrincipal
             GrabacionBD("INSERT INTO Visores_Cocina(IdEnvio_Local) VALUES('True')")
 
         Else
-            Dim brr As Integer = GrabacionBD("UPDATE Configuraciones SET Visor_Cocina='True'")
+            Dim brr As Integer = GrabacionBD("UPDATE Configuraciones SET Visor_Cocina='False'")
         End If
     End Sub
 

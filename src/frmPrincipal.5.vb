@@ -38,12 +38,12 @@ Partial Public Class frmPrincipal
         Dim codigo4 As String = ""
         Dim codigo5 As String = ""
 
-        ' Each code is a decimal number in the "~"-separated sequence; a position only counts when
-        ' more "~" pieces follow it, except the fifth, which needs just five pieces.
-        If UBound(Split(secuencia, Chr(126))) > 0 Then codigo1 = Split(secuencia, Chr(126))(0)
-        If UBound(Split(secuencia, Chr(126))) > 1 Then codigo2 = Split(secuencia, Chr(126))(1)
-        If UBound(Split(secuencia, Chr(126))) > 2 Then codigo3 = Split(secuencia, Chr(126))(2)
-        If UBound(Split(secuencia, Chr(126))) > 3 Then codigo4 = Split(secuencia, Chr(126))(3)
+        ' Each code is a decimal number in the "~"-separated sequence; a position counts when the
+        ' sequence has a piece for it, so "27~105" sets the first two codes.
+        If UBound(Split(secuencia, Chr(126))) >= 0 Then codigo1 = Split(secuencia, Chr(126))(0)
+        If UBound(Split(secuencia, Chr(126))) >= 1 Then codigo2 = Split(secuencia, Chr(126))(1)
+        If UBound(Split(secuencia, Chr(126))) >= 2 Then codigo3 = Split(secuencia, Chr(126))(2)
+        If UBound(Split(secuencia, Chr(126))) >= 3 Then codigo4 = Split(secuencia, Chr(126))(3)
         If UBound(Split(secuencia, Chr(126))) >= 4 Then codigo5 = Split(secuencia, Chr(126))(4)
 
         Dim ret As Object
@@ -200,8 +200,8 @@ Partial Public Class frmPrincipal
         Dim dr As OleDb.OleDbDataReader = ConexionLocal.ConsultaBD("select * from Equipo")
         ' Only the first row of Equipo is read; an empty table leaves both values as "".
         If dr.Read Then
-            disco = dr("Procesador")
-            procesador = dr("DiscoDuro")
+            disco = dr("DiscoDuro")
+            procesador = dr("Procesador")
         End If
         dr.Close()
         conexionInformes.Close()

@@ -336,10 +336,14 @@ Partial Public Class frmPrincipal
         For Each fila_detalle_hechos As DataGridViewRow In grid_detalles_hechos.Rows
 
             ' Rows are set to Enviado and their order closed while the page is drawn, not after
-            ' the printer confirms. Only one page is produced, so every processed line must fit on
-            ' it.
+            ' the printer confirms. A line that would pass the page's bottom goes, with the rest
+            ' still Procesado, on the next page.
             If fila_detalle_hechos.Cells("Estado").Value = "Procesado" Then
 
+                If y + 2 * altoLinea > e.MarginBounds.Bottom Then
+                    e.HasMorePages = True
+                    Exit For
+                End If
 
                 texto = fila_detalle_hechos.Cells("Articulo").Value
 
@@ -368,7 +372,7 @@ Partial Public Class frmPrincipal
         ' When a cut sequence exists, six more line heights are added below the last article
         ' before the cut is sent, 84 units at altoLinea 14. The fifth mark starts at the left
         ' margin and the others are indented by eight spaces.
-        If secCorteBarra.Length > 0 Then
+        If secCorteBarra.Length > 0 And Not e.HasMorePages Then
             For i = 1 To 6
                 y = y + altoLinea
                 If i = 5 Then
@@ -381,6 +385,13 @@ Partial Public Class frmPrincipal
         End If
 
         x = 0
+
+        pdFont.Dispose()
+        pdFont1.Dispose()
+        pdFontBold.Dispose()
+        pdFontBold1.Dispose()
+        pdFontBold2.Dispose()
+        pdFormat.Dispose()
 
     End Sub
     ''' <summary>

@@ -55,4 +55,15 @@ Public Class ConfiguracionTests
         form.Close()
     End Sub
 
+    <Fact>
+    Sub ApagarElVisorLoGuardaApagado()
+        Dim base As String = NuevaBase()
+        Dim form As frmPrincipal = Abrir(base)
+        Tocar(form.btnUtilizarVisor)
+        Assert.Equal("True", Consultar(base, "SELECT Visor_Cocina AS v FROM Configuraciones"))
+        Tocar(form.btnUtilizarVisor)
+        Assert.Equal("False", Consultar(base, "SELECT Visor_Cocina AS v FROM Configuraciones"))
+        form.Dispose()
+    End Sub
+
 End Class
