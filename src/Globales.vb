@@ -3,7 +3,7 @@ Imports UtilidadesNet
 
 ''' <summary>
 ''' The globals that the form's files use, the start of the program, and the unqualified database
-''' and colour calls of frmPrincipal.4.vb, which hand on to the form's ConexionNet and ColorearNet.
+''' and colour calls of frmPrincipal.Eventos.vb, which hand on to the form's ConexionNet and ColorearNet.
 ''' </summary>
 Public Module Globales
 
