@@ -144,14 +144,9 @@ Partial Public Class frmPrincipal
 #Region "GRID DETALLES"
     Private Sub CD_btnEnvio_Click(sender As Object, e As PanelTactil2017.ObjetoPanel)
 
-        Dim po As New PanelTactil2017.ObjetoPanel
+        If e.Valor Is Nothing Then Exit Sub
 
-        po = e
-
-
-        If po.Valor Is Nothing Then Exit Sub
-
-        Dim oC As ids_EnvioFactura = DirectCast(po.Valor, ids_EnvioFactura)
+        Dim oC As ids_EnvioFactura = DirectCast(e.Valor, ids_EnvioFactura)
         Valor = oC.IdVenta
         lblNumPedido.Text = Traducir.traducir(6008) & Valor
         valorEnvio = oC.IdEnvio
@@ -229,14 +224,9 @@ Partial Public Class frmPrincipal
     Private Sub CD_btnDetallesDoble_Click(sender As Object, e As PanelTactil2017.ObjetoPanel)
 
 
-        Dim po As New PanelTactil2017.ObjetoPanel
+        If e.Valor Is Nothing Then Exit Sub
 
-        po = e
-
-
-        If po.Valor Is Nothing Then Exit Sub
-
-        Dim oC As ids_EnvioFactura = DirectCast(po.Valor, ids_EnvioFactura)
+        Dim oC As ids_EnvioFactura = DirectCast(e.Valor, ids_EnvioFactura)
         Valor = oC.IdVenta
         lblNumPedido.Text = Traducir.traducir(6008) & Valor
         valorEnvio = oC.IdEnvio
@@ -290,12 +280,12 @@ Partial Public Class frmPrincipal
                         ' Filtro 2 adds only unserved units and filtro 1 adds every unit. Under
                         ' filtro 3, or filtro 2 with a served unit, no row is added.
                         If (estaServido_ = False And filtro = 2) Then
-                            Dim fila = grid.Rows.Add
+                            grid.Rows.Add()
                             mostrarBusqueda = True
                         ElseIf (estaServido_ = True And filtro = 3) Then
                             mostrarBusqueda = False
                         ElseIf filtro = 1 Then
-                            Dim fila = grid.Rows.Add
+                            grid.Rows.Add()
                             mostrarBusqueda = True
                         End If
                         ' Only valid because mostrarBusqueda becomes True only right after
@@ -328,7 +318,7 @@ Partial Public Class frmPrincipal
                             End If
 
 
-                            Dim observaciones As String = cargarObservaciones(NumVenta, dr1(Traducir.traducir(8147)), j, dr1(Traducir.traducir(8075)))
+                            cargarObservaciones(NumVenta, dr1(Traducir.traducir(8147)), j, dr1(Traducir.traducir(8075)))
 
 
                         End If
@@ -360,10 +350,10 @@ Partial Public Class frmPrincipal
                         If (estaServido_ = False And filtro = 2) Then
                             mostrarBusqueda = False
                         ElseIf (estaServido_ = True And filtro = 3) Then
-                            Dim fila = grid.Rows.Add
+                            grid.Rows.Add()
                             mostrarBusqueda = True
                         ElseIf filtro = 1 Then
-                            Dim fila = grid.Rows.Add
+                            grid.Rows.Add()
                             mostrarBusqueda = True
                         End If
                         Dim nfila As Integer = grid.Rows.Count - 1
@@ -395,7 +385,7 @@ Partial Public Class frmPrincipal
                             End If
 
 
-                            Dim observaciones As String = cargarObservacionesHechos(NumVenta, dr1(Traducir.traducir(8147)), j, dr1(Traducir.traducir(8075)))
+                            cargarObservacionesHechos(NumVenta, dr1(Traducir.traducir(8147)), j, dr1(Traducir.traducir(8075)))
 
 
                         End If

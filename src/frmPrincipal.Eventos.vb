@@ -17,8 +17,7 @@ Partial Public Class frmPrincipal
 
         Do While DR.Read
 
-            Dim a As Integer
-            a = grid_Detalles.Rows.Add()
+            grid_Detalles.Rows.Add()
 
             Dim fila As Integer
 
@@ -58,8 +57,7 @@ Partial Public Class frmPrincipal
 
         Do While DR.Read
 
-            Dim a As Integer
-            a = grid_detalles_hechos.Rows.Add()
+            grid_detalles_hechos.Rows.Add()
 
             Dim fila As Integer
 
@@ -360,13 +358,9 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub clickZona(sender As Object, obj As PanelTactil2017.ObjetoPanel)
-        Dim objPanel As New PanelTactil2017.ObjetoPanel
-
-        objPanel = obj
-
         ' The zone only takes effect in memory here. It is written to Configuraciones on leaving
         ' the configuration panel.
-        ValorZona = objPanel.Valor
+        ValorZona = obj.Valor
 
         Me.lblNomZona.Text = obtenerNomZonaXCodigo(ValorZona)
 
@@ -405,7 +399,7 @@ Partial Public Class frmPrincipal
         sSQL = sSQL & "Config_TPV_Ordenado_Fecha='" & Me.BtnOnOffTotal.Valor & "',"
         sSQL = sSQL & "Config_TPV_Ordenado_Fecha_pwd='" & Me.BtnOnOffPwd.Valor & "',"
 
-        Dim resul As Integer = Update_BD_Local("Configuraciones", sSQL, "", False, "WHERE ID_Config=" & IdConfiguraciones & "", False, "", "", "", -1)
+        Update_BD_Local("Configuraciones", sSQL, "", False, "WHERE ID_Config=" & IdConfiguraciones & "", False, "", "", "", -1)
 
         PanelConfig.Visible = False
 
@@ -454,12 +448,12 @@ Partial Public Class frmPrincipal
 
     Private Sub btnUtilizarVisor_CambiaValor() Handles btnUtilizarVisor.CambiaValor
         If btnUtilizarVisor.Valor Then
-            Dim brr As Integer = GrabacionBD("UPDATE Configuraciones SET Visor_Cocina='True'")
+            GrabacionBD("UPDATE Configuraciones SET Visor_Cocina='True'")
 
             GrabacionBD("INSERT INTO Visores_Cocina(IdEnvio_Local) VALUES('True')")
 
         Else
-            Dim brr As Integer = GrabacionBD("UPDATE Configuraciones SET Visor_Cocina='False'")
+            GrabacionBD("UPDATE Configuraciones SET Visor_Cocina='False'")
         End If
     End Sub
 

@@ -47,10 +47,7 @@ Partial Public Class frmPrincipal
                     ' The default background cycles through colours 1 to 5 in order of arrival.
                     If contador > 5 Then contador = 1
                     colorFondo = cargarColorDefecto(contador)
-                    Dim ColorLabel = cargarColorLabel(CDate(reg("horaVenta")), CDate(reg("fechaVenta")), info)
-                    Dim Qcolor As Color
-                    If ColorLabel Is Nothing Then Qcolor = New Color Else Qcolor = DirectCast(ColorLabel, Color)
-                    Dim ColorHora As Color = Qcolor
+                    Dim ColorHora As Color = cargarColorLabel(CDate(reg("horaVenta")), CDate(reg("fechaVenta")), info)
                     Dim Cliente = reg("idCliente").ToString()
                     ' The client code is cut to 9 characters to keep the title short.
                     If Cliente.Length > 9 Then Cliente = Cliente.Substring(0, 9)
@@ -182,10 +179,7 @@ Partial Public Class frmPrincipal
                     Dim info As String = ""
                     If contador > 5 Then contador = 1
                     colorFondo = cargarColorDefecto(contador)
-                    Dim ColorLabel = cargarColorLabel(CDate(reg("horaVenta")), CDate(reg("fechaVenta")), info)
-                    Dim Qcolor As Color
-                    If ColorLabel Is Nothing Then Qcolor = New Color Else Qcolor = DirectCast(ColorLabel, Color)
-                    Dim ColorHora As Color = Qcolor
+                    Dim ColorHora As Color = cargarColorLabel(CDate(reg("horaVenta")), CDate(reg("fechaVenta")), info)
                     Dim Cliente = reg("idCliente").ToString()
                     If Cliente.Length > 9 Then Cliente = Cliente.Substring(0, 9)
                     Dim Mesa As String

@@ -23,8 +23,7 @@ Partial Public Class frmPrincipal
     ''' </summary>
     ''' <param name="strmsjImprime">Texto a imprimir</param>
     Private Sub cortarImpre(ByVal strmsjImprime As String, ByVal impresora As String, ByVal secuencia As String, ByVal saltos As Boolean, Optional ByVal separacionTop As Long = -1, Optional ByVal imagen As Image = Nothing, Optional anchoImagen As Integer = 0)
-        Dim ret As Object
-        ret = RawPrinterHelper.SendStringToPrinter(impresora, strmsjImprime)
+        RawPrinterHelper.SendStringToPrinter(impresora, strmsjImprime)
         ' The cut sequence goes after the text, so the paper is cut below what was printed; an
         ' empty sequence prints without cutting.
         If secuencia.Length > 0 Then
@@ -46,10 +45,9 @@ Partial Public Class frmPrincipal
         If UBound(Split(secuencia, Chr(126))) >= 3 Then codigo4 = Split(secuencia, Chr(126))(3)
         If UBound(Split(secuencia, Chr(126))) >= 4 Then codigo5 = Split(secuencia, Chr(126))(4)
 
-        Dim ret As Object
         ' All five bytes go out in one send, e.g. "27~100~3~0~1" sends 27, 100, 3, 0, 1; a
         ' position left empty sends Chr(0).
-        ret = RawPrinterHelper.SendStringToPrinter(impresora, Chr(Val(codigo1)) & Chr(Val(codigo2)) & Chr(Val(codigo3)) & Chr(Val(codigo4)) & Chr(Val(codigo5)))
+        RawPrinterHelper.SendStringToPrinter(impresora, Chr(Val(codigo1)) & Chr(Val(codigo2)) & Chr(Val(codigo3)) & Chr(Val(codigo4)) & Chr(Val(codigo5)))
     End Sub
 
     ''' <summary>
@@ -161,7 +159,7 @@ Partial Public Class frmPrincipal
 
             Catch Ex As Exception
                 'Si se produce alguna excepción la mostramos
-                Dim r As DialogResult = MessageBox.Show("Se ha producido un error " & Ex.Message)
+                MessageBox.Show("Se ha producido un error " & Ex.Message)
             End Try
         Else
             'Si se pulsa sobre el botón cancelar, salimos

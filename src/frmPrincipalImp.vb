@@ -57,7 +57,7 @@ Partial Public Class frmPrincipal
                     ' orders when printing, so all three places must change together.
                     If estaServido(secuencia, opcion, idPedido, servido) Then
 
-                        Dim resultado As Integer = bd.GrabacionBD("delete from cabecera_pedido where id_funcpuestoorig = " & secuencia & " and id_pedido_funcpuesto = " & opcion & " and id_funcpuestodest = " & idPedido & " and id_pedido_funcpuestodest = " & servido)
+                        bd.GrabacionBD("delete from cabecera_pedido where id_funcpuestoorig = " & secuencia & " and id_pedido_funcpuesto = " & opcion & " and id_funcpuestodest = " & idPedido & " and id_pedido_funcpuestodest = " & servido)
 
                         grid_detalles_hechos.Rows(fila).Cells("Articulo").Style.BackColor = Color.White
                         grid_detalles_hechos.ClearSelection()
@@ -127,7 +127,7 @@ Partial Public Class frmPrincipal
 
             If hayPendientesServir Then
 
-                Dim resultado As String = imprimirEnvioCocina()
+                imprimirEnvioCocina()
 
             End If
 
@@ -280,7 +280,6 @@ Partial Public Class frmPrincipal
         ' Tipo Letra
         pdFontSize = 12
         pdFontSize1 = 9
-        pdFontSize1 = Convert.ToSingle(pdFontSize1)
 
         Dim pdFont As New Font(pdFontFamilyName, pdFontSize)
         Dim pdFont1 As New Font(pdFontFamilyName, pdFontSize1)
@@ -361,7 +360,7 @@ Partial Public Class frmPrincipal
                 Dim sp As Long = fila_detalle_hechos.Cells("Secuencia").Value
                 Dim UdsPuesto As Long = fila_detalle_hechos.Cells("Servido").Value
 
-                Dim s As Integer = bd.Update_BD_Local("cabecera_pedido", "cerrado='S'", "", False,
+                bd.Update_BD_Local("cabecera_pedido", "cerrado='S'", "", False,
                      " where id_funcpuestoorig = " & sp & " and id_pedido_funcpuesto = " & IdFuncPuestoOrig & " and id_funcpuestodest = " & valorCodigo & " and id_pedido_funcpuestodest = " & UdsPuesto, False, "", "", "", -1)
 
             End If
@@ -424,7 +423,7 @@ Partial Public Class frmPrincipal
                 Dim UdsPuesto As Long = fila_detalle_hechos.Cells("Servido").Value
 
 
-                Dim s As Integer = bd.Update_BD_Local("cabecera_pedido", "cerrado='S'", "", False,
+                bd.Update_BD_Local("cabecera_pedido", "cerrado='S'", "", False,
                 " where id_funcpuestoorig = " & sp & " and id_pedido_funcpuesto = " & IdFuncPuestoOrig & " and id_funcpuestodest = " & valorCodigo & " and id_pedido_funcpuestodest = " & UdsPuesto, False, "", "", "", -1)
 
             End If
