@@ -23,12 +23,12 @@ Public Module Globales
 
     ' Grid columns: the product name carries the observations, indice_item the row number.
     Public Const COL_OBSERVACIONES As String = "nombre_item"
-    Public Const COL_NumberoFila As String = "indice_item"
+    Public Const COL_NumeroFila As String = "indice_item"
     Public Const COL_Id_num_venta As String = "Num_Factura"
     Public Const COLUMNA_CODIGO_COMANDA As String = "codigo_item"
     Public Const COL_IdEnvio As String = "idEnvio"
     Public Const COL_OBSERVACIONES_HECHOS As String = "nombre_item_2"
-    Public Const COL_NumberoFila_hechos As String = "indice_item_2"
+    Public Const COL_NumeroFila_hechos As String = "indice_item_2"
 
     ' Set by frmPrincipal's constructor.
     Friend conexionFormulario As ConexionNet

@@ -147,9 +147,9 @@ Partial Public Class frmPrincipal
         If e.Valor Is Nothing Then Exit Sub
 
         Dim oC As ids_EnvioFactura = DirectCast(e.Valor, ids_EnvioFactura)
-        Valor = oC.IdVenta
+        Valor = oC.idVenta
         lblNumPedido.Text = Traducir.traducir(6008) & Valor
-        valorEnvio = oC.IdEnvio
+        valorEnvio = oC.idEnvio
         lblNomMesa.Text = oC.NomMesa
         lblMinutos.Text = oC.Minutos
         lblSalon.Text = ObtenerSalonPedido(Valor)
@@ -227,9 +227,9 @@ Partial Public Class frmPrincipal
         If e.Valor Is Nothing Then Exit Sub
 
         Dim oC As ids_EnvioFactura = DirectCast(e.Valor, ids_EnvioFactura)
-        Valor = oC.IdVenta
+        Valor = oC.idVenta
         lblNumPedido.Text = Traducir.traducir(6008) & Valor
-        valorEnvio = oC.IdEnvio
+        valorEnvio = oC.idEnvio
 
 
         btnVerTodo.BackColor = gestionColoresv.ObtenerColor_Foco
@@ -255,7 +255,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub btnEditarPedido_Click(sender As Object, e As EventArgs) Handles bt_salir_salones.Click
+    Private Sub bt_salir_salones_Click(sender As Object, e As EventArgs) Handles bt_salir_salones.Click
 
         ' Cleared before Close so the shared reference does not keep pointing at this closed form.
         frmPrincipal.formActivo = Nothing

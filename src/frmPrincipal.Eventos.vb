@@ -33,7 +33,7 @@ Partial Public Class frmPrincipal
             grid_Detalles.Rows(fila).Cells(COL_OBSERVACIONES).Value = observaciones
 
             ' Marks this as a note row so the cell-click handler skips it.
-            grid_Detalles.Rows(fila).Cells(COL_NumberoFila).Value = -1
+            grid_Detalles.Rows(fila).Cells(COL_NumeroFila).Value = -1
 
         Loop
 
@@ -72,7 +72,7 @@ Partial Public Class frmPrincipal
 
             grid_detalles_hechos.Rows(fila).Cells(COL_OBSERVACIONES_HECHOS).Value = observaciones
 
-            grid_detalles_hechos.Rows(fila).Cells(COL_NumberoFila_hechos).Value = -1
+            grid_detalles_hechos.Rows(fila).Cells(COL_NumeroFila_hechos).Value = -1
 
         Loop
 
@@ -91,7 +91,7 @@ Partial Public Class frmPrincipal
 
             ' Rows holding a dish note carry -1 in this column, so this check makes clicks on note
             ' rows do nothing.
-            Dim nfila As Long = grid_Detalles.Rows(fila).Cells(COL_NumberoFila).Value
+            Dim nfila As Long = grid_Detalles.Rows(fila).Cells(COL_NumeroFila).Value
 
             If nfila > -1 Then
 
@@ -291,9 +291,9 @@ Partial Public Class frmPrincipal
             lblSegActualizacion.Text = val_segundos_actualizacion
         Else
             ' Passing an empty list empties both touch panels before the screen is rebuilt.
-            Dim listaArev As New List(Of Object)
-            panelVentasActivas.MostrarLista(listaArev)
-            PanelSinVentas.MostrarLista(listaArev)
+            Dim listaVacia As New List(Of Object)
+            panelVentasActivas.MostrarLista(listaVacia)
+            PanelSinVentas.MostrarLista(listaVacia)
             While grid_Detalles.Rows.Count > 0
                 grid_Detalles.Rows.RemoveAt(0)
             End While
@@ -408,7 +408,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub btnColor1_Click(sender As Object, e As EventArgs) Handles btnColor6.Click, btnColor5.Click, btnColor4.Click, btnColor3.Click, btnColor2.Click, btnColor1.Click
+    Private Sub btnColor_Click(sender As Object, e As EventArgs) Handles btnColor6.Click, btnColor5.Click, btnColor4.Click, btnColor3.Click, btnColor2.Click, btnColor1.Click
 
         ' Shared by all six colour buttons. The colour is read late-bound from whichever button
         ' raised the click.

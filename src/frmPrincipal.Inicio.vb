@@ -97,7 +97,7 @@ Partial Public Class frmPrincipal
     Private Function obtenerResumen() As String
         Dim platos As Integer = 0
         For Each fila As DataGridViewRow In grid_detalles_hechos.Rows
-            If fila.Cells(COL_NumberoFila_hechos).Value <> -1 Then platos += 1
+            If fila.Cells(COL_NumeroFila_hechos).Value <> -1 Then platos += 1
         Next
         Return lblTotalServidos.Text & " " & platos
     End Function

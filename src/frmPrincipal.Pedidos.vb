@@ -268,11 +268,11 @@ Partial Public Class frmPrincipal
         d1 = CDate(h1)
         Dim d2 As String = Format(DateTime.Now, "dd/MM/yyyy HH:mm")
 
-        Dim dAhora As String = Format(d1, "dd/MM/yyyy HH:mm")
+        Dim dVenta As String = Format(d1, "dd/MM/yyyy HH:mm")
 
         ' Both ends are cut to minute precision first. A sale time later than now gives a negative
         ' value, which falls outside every range and stays Transparent.
-        diferencia = DateDiff(DateInterval.Minute, CDate(dAhora), CDate(d2))
+        diferencia = DateDiff(DateInterval.Minute, CDate(dVenta), CDate(d2))
 
         '**** fin
 

@@ -12,7 +12,7 @@ Partial Public Class frmPrincipal
     Private idioma As String
     Private multiIdioma As IdiomasNet
     Private colorLetraBotonCliente As System.Drawing.Color
-    Private MarcoboTonCliente As System.Drawing.Color
+    Private MarcoBotonCliente As System.Drawing.Color
     Private esSQLServer As Boolean
     Private Shared _Default As frmPrincipal
 
@@ -89,7 +89,7 @@ Partial Public Class frmPrincipal
 
 
         colorLetraBotonCliente = Me.colorear.Obtenercolorletra()
-        MarcoboTonCliente = Me.colorear.ObtenerColor_MarcoBoton()
+        MarcoBotonCliente = Me.colorear.ObtenerColor_MarcoBoton()
 
     End Sub
     ''' <summary>
@@ -214,16 +214,15 @@ Partial Public Class frmPrincipal
         ' Setting the size below raises Resize again: those nested events are left alone.
         If redimensionando Then Return
         redimensionando = True
-        ' ResizeAlto holds the new width and ResizeAncho the new height; both are read before the
-        ' form is set back to its stored size.
-        Dim ResizeAlto As Double = Me.Width
-        Dim ResizeAncho As Double = Me.Height
+        ' The new size is read before the form is set back to its stored size.
+        Dim ResizeAncho As Double = Me.Width
+        Dim ResizeAlto As Double = Me.Height
 
         Me.Width = TamañoOrigenAncho
         Me.Height = TamañoOrigenAlto
         ' Scales the controls from the stored size to the new one, then keeps the result as the
         ' base for the next resize.
-        Me.redimensionador.CambiarTamaño(Me, TamañoOrigenAncho, TamañoOrigenAlto, ResizeAlto, ResizeAncho)
+        Me.redimensionador.CambiarTamaño(Me, TamañoOrigenAncho, TamañoOrigenAlto, ResizeAncho, ResizeAlto)
         TamañoOrigenAncho = Me.Width
         TamañoOrigenAlto = Me.Height
         redimensionando = False

@@ -164,7 +164,7 @@ Partial Public Class frmPrincipal
     Function ObtenerModoImpresion(nombre As String) As Integer
         ' Modos:
         '1.- TEXTO
-        Const TexTo = 1
+        Const Texto = 1
         '2.- No impresora + XML
         Const Xml = 2
 
@@ -183,7 +183,7 @@ Partial Public Class frmPrincipal
         rs.Close()
 
         If (LCase(ModoImpre) = "texto") Then
-            modoImp = TexTo
+            modoImp = Texto
         End If
 
         Return modoImp
@@ -236,11 +236,11 @@ Partial Public Class frmPrincipal
                         ' StandardPrintController prints without the progress dialog.
                         pdClase.PrintController = New Printing.StandardPrintController
 
-                        Dim pSize As Printing.PaperSource = New Printing.PaperSource
-                        pSize.SourceName = "Standar-Canon"
-                        pSize.RawKind = 276
+                        Dim origenPapel As Printing.PaperSource = New Printing.PaperSource
+                        origenPapel.SourceName = "Standar-Canon"
+                        origenPapel.RawKind = 276
 
-                        pdClase.DefaultPageSettings.PaperSource = pSize
+                        pdClase.DefaultPageSettings.PaperSource = origenPapel
 
                         ' A new PrintDocument is created for each send, so the handler is attached
                         ' only once. Print runs PrintPage before the ticket is cut below.
@@ -355,13 +355,13 @@ Partial Public Class frmPrincipal
                 fila_detalle_hechos.Cells("Estado").Value = "Enviado"
 
 
-                Dim IdFuncPuestoOrig As Long = fila_detalle_hechos.Cells("Opcion").Value
-                Dim valorCodigo As Long = fila_detalle_hechos.Cells("IdPedido").Value
-                Dim sp As Long = fila_detalle_hechos.Cells("Secuencia").Value
-                Dim UdsPuesto As Long = fila_detalle_hechos.Cells("Servido").Value
+                Dim opcion As Long = fila_detalle_hechos.Cells("Opcion").Value
+                Dim idPedido As Long = fila_detalle_hechos.Cells("IdPedido").Value
+                Dim secuencia As Long = fila_detalle_hechos.Cells("Secuencia").Value
+                Dim servido As Long = fila_detalle_hechos.Cells("Servido").Value
 
                 bd.Update_BD_Local("cabecera_pedido", "cerrado='S'", "", False,
-                     " where id_funcpuestoorig = " & sp & " and id_pedido_funcpuesto = " & IdFuncPuestoOrig & " and id_funcpuestodest = " & valorCodigo & " and id_pedido_funcpuestodest = " & UdsPuesto, False, "", "", "", -1)
+                     " where id_funcpuestoorig = " & secuencia & " and id_pedido_funcpuesto = " & opcion & " and id_funcpuestodest = " & idPedido & " and id_pedido_funcpuestodest = " & servido, False, "", "", "", -1)
 
             End If
 
@@ -417,14 +417,14 @@ Partial Public Class frmPrincipal
 
                 fila_detalle_hechos.Cells("Estado").Value = "Enviado"
 
-                Dim IdFuncPuestoOrig As Long = fila_detalle_hechos.Cells("Opcion").Value
-                Dim valorCodigo As Long = fila_detalle_hechos.Cells("IdPedido").Value
-                Dim sp As Long = fila_detalle_hechos.Cells("Secuencia").Value
-                Dim UdsPuesto As Long = fila_detalle_hechos.Cells("Servido").Value
+                Dim opcion As Long = fila_detalle_hechos.Cells("Opcion").Value
+                Dim idPedido As Long = fila_detalle_hechos.Cells("IdPedido").Value
+                Dim secuencia As Long = fila_detalle_hechos.Cells("Secuencia").Value
+                Dim servido As Long = fila_detalle_hechos.Cells("Servido").Value
 
 
                 bd.Update_BD_Local("cabecera_pedido", "cerrado='S'", "", False,
-                " where id_funcpuestoorig = " & sp & " and id_pedido_funcpuesto = " & IdFuncPuestoOrig & " and id_funcpuestodest = " & valorCodigo & " and id_pedido_funcpuestodest = " & UdsPuesto, False, "", "", "", -1)
+                " where id_funcpuestoorig = " & secuencia & " and id_pedido_funcpuesto = " & opcion & " and id_funcpuestodest = " & idPedido & " and id_pedido_funcpuestodest = " & servido, False, "", "", "", -1)
 
             End If
 
